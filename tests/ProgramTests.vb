@@ -10,11 +10,7 @@ Public Class ProgramTests
     Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Private ReadOnly StubFile As String = Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "Windows", "Performance", "WinSAT", "DataStore"), "*.xml")(0)
 
-    Private ReadOnly Property XmlFile As String
-        Get
-            Return Path.Combine(Folder, Path.GetFileName(StubFile))
-        End Get
-    End Property
+    Private ReadOnly XmlFile As String = Path.Combine(Folder, Path.GetFileName(StubFile))
 
     Public Sub New()
         Directory.CreateDirectory(Folder)
