@@ -20,14 +20,18 @@ Public Class ProgramTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Global.Leistungsindex_Faker.My.MyProject.Forms.frmMain = Nothing
+        Form = Nothing
         Directory.Delete(Folder, True)
     End Sub
 
-    Private Shared ReadOnly Property Form As frmMain
+    ' Setting it to Nothing disposes the default form, so the next use gets a fresh one.
+    Private Shared Property Form As frmMain
         Get
             Return Global.Leistungsindex_Faker.My.MyProject.Forms.frmMain
         End Get
+        Set(ByVal Value As frmMain)
+            Global.Leistungsindex_Faker.My.MyProject.Forms.frmMain = Value
+        End Set
     End Property
 
     Private Function Node(ByVal Name As String) As String
@@ -87,7 +91,7 @@ Public Class ProgramTests
         DataStoreFolder = Path.Combine(Folder, "missing") & "\"
         Form.Show()
         Assert.Contains("Keine Leistungsindex-Dateien gefunden!", Form.txtLog.Text)
-        Global.Leistungsindex_Faker.My.MyProject.Forms.frmMain = Nothing
+        Form = Nothing
 
         ' A file that lacks DiskScore: reading stops there, and saving leaves the file as it was.
         Dim Lacking = File.ReadAllText(XmlFile).Replace("<DiskScore>6.2</DiskScore>", "")
