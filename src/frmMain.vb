@@ -63,7 +63,7 @@ Public Class frmMain
     ''' SystemScore. Example: 5.9, 3.4, 7.1, 4.0, 6.2 shows 3.4.
     ''' </summary>
     Private Sub txt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtHDD.TextChanged, txtGraKaGames.TextChanged, txtGraKa.TextChanged, txtCPU.TextChanged, txtRAM.TextChanged
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
 
         Dim SystemScore() As String = {txtCPU.Text, txtRAM.Text, txtGraKa.Text, txtGraKaGames.Text, txtHDD.Text}
 
@@ -74,7 +74,7 @@ Public Class frmMain
 
         Exit Sub
 ' Any error here shows "0.0" as the overall score.
-L0:
+ErrorHandler:
         lblAll.Text = "0.0"
     End Sub
 

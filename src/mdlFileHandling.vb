@@ -42,7 +42,7 @@ Module mdlFileHandling
     End Sub
 
     Public Function SaveValues() As Int32
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
 
         Dim WXmlDoc As XmlNode
         Dim Xml_Doc As New System.Xml.XmlDocument
@@ -50,7 +50,7 @@ Module mdlFileHandling
         Xml_Doc.XmlResolver = Nothing
         Xml_Doc.Load(DataStoreFolder & LastXML)
 
-        ' A missing node leaves WXmlDoc as Nothing, the assignment raises, and control jumps to L0
+        ' A missing node leaves WXmlDoc as Nothing, the assignment raises, and control jumps to ErrorHandler
         ' before Save, so the file is not written.
         WXmlDoc = Xml_Doc.SelectSingleNode("//WinSPR/SystemScore")
         WXmlDoc.InnerText = frmMain.lblAll.Text
@@ -83,12 +83,12 @@ Module mdlFileHandling
         Xml_Doc = Nothing
 
         Return 1
-L0:
+ErrorHandler:
         Return 2
     End Function
 
     Public Function ReadValues() As Int32
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
 
         Dim WXmlDoc As XmlNode
         Dim Xml_Doc As New System.Xml.XmlDocument
@@ -109,7 +109,7 @@ L0:
         Xml_Doc = Nothing
 
         Exit Function
-L0:
+ErrorHandler:
         ' A missing node stops reading there, and earlier fields keep their loaded values.
         Call AddLog("Fehler beim Auslesen der Werte!")
     End Function
