@@ -44,42 +44,42 @@ Module mdlFileHandling
     Public Function SaveValues() As Int32
         On Error GoTo ErrorHandler
 
-        Dim WXmlDoc As XmlNode
+        Dim ScoreNode As XmlNode
         Dim Xml_Doc As New System.Xml.XmlDocument
         ' Without a resolver, external DTDs and entities named in the file are not fetched.
         Xml_Doc.XmlResolver = Nothing
         Xml_Doc.Load(DataStoreFolder & LastXML)
 
-        ' A missing node leaves WXmlDoc as Nothing, the assignment raises, and control jumps to ErrorHandler
+        ' A missing node leaves ScoreNode as Nothing, the assignment raises, and control jumps to ErrorHandler
         ' before Save, so the file is not written.
-        WXmlDoc = Xml_Doc.SelectSingleNode("//WinSPR/SystemScore")
-        WXmlDoc.InnerText = frmMain.lblAll.Text
+        ScoreNode = Xml_Doc.SelectSingleNode("//WinSPR/SystemScore")
+        ScoreNode.InnerText = frmMain.lblAll.Text
 
         ' The CPU value is written to three nodes.
-        WXmlDoc = Xml_Doc.SelectSingleNode("//WinSPR/CpuScore")
-        WXmlDoc.InnerText = frmMain.txtCPU.Text
+        ScoreNode = Xml_Doc.SelectSingleNode("//WinSPR/CpuScore")
+        ScoreNode.InnerText = frmMain.txtCPU.Text
 
-        WXmlDoc = Xml_Doc.SelectSingleNode("//WinSPR/CPUSubAggScore")
-        WXmlDoc.InnerText = frmMain.txtCPU.Text
+        ScoreNode = Xml_Doc.SelectSingleNode("//WinSPR/CPUSubAggScore")
+        ScoreNode.InnerText = frmMain.txtCPU.Text
 
-        WXmlDoc = Xml_Doc.SelectSingleNode("//WinSPR/VideoEncodeScore")
-        WXmlDoc.InnerText = frmMain.txtCPU.Text
+        ScoreNode = Xml_Doc.SelectSingleNode("//WinSPR/VideoEncodeScore")
+        ScoreNode.InnerText = frmMain.txtCPU.Text
 
-        WXmlDoc = Xml_Doc.SelectSingleNode("//WinSPR/MemoryScore")
-        WXmlDoc.InnerText = frmMain.txtRAM.Text
+        ScoreNode = Xml_Doc.SelectSingleNode("//WinSPR/MemoryScore")
+        ScoreNode.InnerText = frmMain.txtRAM.Text
 
-        WXmlDoc = Xml_Doc.SelectSingleNode("//WinSPR/GraphicsScore")
-        WXmlDoc.InnerText = frmMain.txtGraKa.Text
+        ScoreNode = Xml_Doc.SelectSingleNode("//WinSPR/GraphicsScore")
+        ScoreNode.InnerText = frmMain.txtGraKa.Text
 
-        WXmlDoc = Xml_Doc.SelectSingleNode("//WinSPR/GamingScore")
-        WXmlDoc.InnerText = frmMain.txtGraKaGames.Text
+        ScoreNode = Xml_Doc.SelectSingleNode("//WinSPR/GamingScore")
+        ScoreNode.InnerText = frmMain.txtGraKaGames.Text
 
-        WXmlDoc = Xml_Doc.SelectSingleNode("//WinSPR/DiskScore")
-        WXmlDoc.InnerText = frmMain.txtHDD.Text
+        ScoreNode = Xml_Doc.SelectSingleNode("//WinSPR/DiskScore")
+        ScoreNode.InnerText = frmMain.txtHDD.Text
 
         Xml_Doc.Save(DataStoreFolder & LastXML)
 
-        WXmlDoc = Nothing
+        ScoreNode = Nothing
         Xml_Doc = Nothing
 
         Return 1
@@ -90,7 +90,7 @@ ErrorHandler:
     Public Function ReadValues() As Int32
         On Error GoTo ErrorHandler
 
-        Dim WXmlDoc As XmlNode
+        Dim ScoreNode As XmlNode
         Dim Xml_Doc As New System.Xml.XmlDocument
         Xml_Doc.XmlResolver = Nothing
         Xml_Doc.Load(DataStoreFolder & LastXML)
@@ -105,7 +105,7 @@ ErrorHandler:
         frmMain.txtGraKaGames.Text = Xml_Doc.SelectSingleNode("//WinSPR/GamingScore").InnerText
         frmMain.txtHDD.Text = Xml_Doc.SelectSingleNode("//WinSPR/DiskScore").InnerText
 
-        WXmlDoc = Nothing
+        ScoreNode = Nothing
         Xml_Doc = Nothing
 
         Exit Function
