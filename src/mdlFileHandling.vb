@@ -90,7 +90,6 @@ ErrorHandler:
     Public Function ReadValues() As Int32
         On Error GoTo ErrorHandler
 
-        Dim ScoreNode As XmlNode
         Dim Xml_Doc As New System.Xml.XmlDocument
         Xml_Doc.XmlResolver = Nothing
         Xml_Doc.Load(DataStoreFolder & LastXML)
@@ -105,7 +104,6 @@ ErrorHandler:
         frmMain.txtGraKaGames.Text = Xml_Doc.SelectSingleNode("//WinSPR/GamingScore").InnerText
         frmMain.txtHDD.Text = Xml_Doc.SelectSingleNode("//WinSPR/DiskScore").InnerText
 
-        ScoreNode = Nothing
         Xml_Doc = Nothing
 
         Exit Function
