@@ -38,7 +38,7 @@ Module mdlFileHandling
 
     Public Sub AddLog(ByVal Entry As String)
         ' New entries go on top, so the log reads newest first.
-        frmMain.txtLog.Text = "[" & FormatDateTime(Date.Now, 3) & "] : " & Entry & vbNewLine & frmMain.txtLog.Text
+        frmMain.txtLog.Text = "[" & FormatDateTime(Date.Now, DateFormat.LongTime) & "] : " & Entry & vbNewLine & frmMain.txtLog.Text
     End Sub
 
     Public Function SaveValues() As Int32
